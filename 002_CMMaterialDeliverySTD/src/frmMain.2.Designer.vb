@@ -1,0 +1,50 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents sbarStatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents tabTabControlMain As System.Windows.Forms.TabControl
+    Friend WithEvents tabpgMain As System.Windows.Forms.TabPage
+    Friend WithEvents tabpgMetaData As System.Windows.Forms.TabPage
+    Friend WithEvents spltcTabpgMetaData As System.Windows.Forms.SplitContainer
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents txtbMetaData_Line01 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line02 As System.Windows.Forms.TextBox
+    Friend WithEvents lblMetaData_Line01 As System.Windows.Forms.Label
+    Friend WithEvents btnMetaData_ExportXML As System.Windows.Forms.Button
+    Friend WithEvents lblMetaData_Line02 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtbMetaData_Line15 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line14 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line13 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line12 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line11 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line10 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line09 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line08 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line07 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line06 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line05 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line04 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line03 As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtbMetaData_Line20 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line19 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line18 As System.Windows.Forms.TextBox
+    Friend WithEvents txtbMetaData_Line17 As System.Windows.Forms.TextBox
+End Class

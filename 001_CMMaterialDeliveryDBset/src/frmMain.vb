@@ -917,9 +917,10 @@ Public Class frmMain
                 Debug.WriteLine("ex.TargetSite-|" & exm.TargetSite.ToString & "|-")
                 Debug.WriteLine("========▲▲▲▲========")
                 ' The raw server message is always logged. The checks below only add a hint for
-                ' three known message starts.
+                ' three known message starts; the driver wraps a server message that comes during
+                ' the login after "failed with message: ".
                 txtbrLogView.Text &= exm.Message.ToString & vbCrLf
-                If System.Text.RegularExpressions.Regex.IsMatch(exm.Message.ToString, "^Access denied") = True Then
+                If System.Text.RegularExpressions.Regex.IsMatch(exm.Message.ToString, "(^|message: )Access denied") = True Then
                     txtbrLogView.Text &= "ＩＤ、パスワードが間違っているようです" & vbCrLf
                     MsgBox(vbCrLf & _
                            "　データベースに接続できません　" & vbCrLf & _
@@ -938,7 +939,7 @@ Public Class frmMain
                 End If
                 ' Before setup the schema is expected not to exist, so this message is logged as
                 ' good news rather than as an error.
-                If System.Text.RegularExpressions.Regex.IsMatch(exm.Message.ToString, "^Unknown database") = True Then
+                If System.Text.RegularExpressions.Regex.IsMatch(exm.Message.ToString, "(^|message: )Unknown database") = True Then
                     txtbrLogView.Text &= "新しいスキーマーです Good!!" & vbCrLf
 
                 End If

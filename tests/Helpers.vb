@@ -1,0 +1,46 @@
+Imports System.Reflection
+Imports MySql.Data.MySqlClient
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>Reaches the forms' private members and makes test schemas with program 1's own setup.</summary>
+Public Module Helpers
+
+    Public Const Host As String = "localhost"
+
+    Public Function CallPrivate(target As Object, name As String, ParamArray args() As Object) As Object
+        Return target.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(target, args)
+    End Function
+
+    ''' <summary>A control (a WithEvents property) or a plain field of a form.</summary>
+    Public Function Field(Of T)(target As Object, name As String) As T
+        Dim flags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+        Dim prop = target.GetType().GetProperty(name, flags)
+        Return CType(If(prop IsNot Nothing, prop.GetValue(target), target.GetType().GetField(name, flags).GetValue(target)), T)
+    End Function
+
+    Public Function NewSchemaName(prefix As String) As String
+        Return prefix & "_" & Guid.NewGuid().ToString("N").Substring(0, 8)
+    End Function
+
+    ''' <summary>Creates the schema and its tables through program 1's own fncDbSetup; returns its error text.</summary>
+    Public Function SetupSchema(schema As String) As String
+        Using setup As New CM_Material_Delivery_DBset.frmMain()
+            Field(Of TextBox)(setup, "textbSettingSchema").Text = schema
+            Return CStr(CallPrivate(setup, "fncDbSetup"))
+        End Using
+    End Function
+
+    Public Function Query(sql As String, Optional schema As String = "") As DataTable
+        Dim table As New DataTable()
+        Using da As New MySqlDataAdapter(sql, "server=" & Host & ";port=3306;user id=root;password=pw" & If(schema = "", "", ";database=" & schema))
+            da.Fill(table)
+        End Using
+        Return table
+    End Function
+
+    Public Sub DropSchema(schema As String)
+        Query("DROP DATABASE IF EXISTS " & schema)
+    End Sub
+
+End Module

@@ -44,3 +44,34 @@ Public Module Helpers
     End Sub
 
 End Module
+
+''' <summary>Runs code on the next modal window (a dialog or a message box) once it is open.</summary>
+Public Module Dialogs
+
+    Public Sub OnNextDialog(act As Action(Of Form))
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                If dialog Is Nothing Then Return
+                timer.Stop()
+                timer.Dispose()
+                act(dialog)
+            End Sub
+        timer.Start()
+    End Sub
+
+    Public Sub ClickButton(dialog As Form, text As String)
+        Dim all = New List(Of Control)
+        Dim pending As New Stack(Of Control)(dialog.Controls.Cast(Of Control)())
+        While pending.Count > 0
+            Dim c = pending.Pop()
+            If TypeOf c Is Button AndAlso c.Text = text Then CType(c, Button).PerformClick() : Return
+            For Each child As Control In c.Controls
+                pending.Push(child)
+            Next
+        End While
+        Throw New InvalidOperationException("no button " & text & " on " & dialog.Text)
+    End Sub
+
+End Module

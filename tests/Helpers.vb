@@ -43,16 +43,22 @@ Public Module Helpers
         Query("DROP DATABASE IF EXISTS " & schema)
     End Sub
 
+    ''' <summary>Program 2's My.Settings.</summary>
+    Public Function Settings() As Configuration.ApplicationSettingsBase
+        Dim settingsType = GetType(CM_Material_Delivery_STD.frmMain).Assembly.GetType("CM_Material_Delivery_STD.My.MySettings")
+        Return CType(settingsType.GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+    End Function
+
 End Module
 
 ''' <summary>Runs code on the next modal window (a dialog or a message box) once it is open.</summary>
 Public Module Dialogs
 
-    Public Sub OnNextDialog(act As Action(Of Form))
+    Public Sub OnNextDialog(act As Action(Of Form), Optional after As Form = Nothing)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
-                Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                Dim dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f IsNot after)
                 If dialog Is Nothing Then Return
                 timer.Stop()
                 timer.Dispose()
@@ -61,17 +67,29 @@ Public Module Dialogs
         timer.Start()
     End Sub
 
+    Public Function Buttons(parent As Control) As IEnumerable(Of Button)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) If(TypeOf c Is Button, {CType(c, Button)}, Buttons(c)))
+    End Function
+
+    ''' <summary>Clicks a button by its text; Mono's message boxes say Yes, No, OK and Cancel.</summary>
     Public Sub ClickButton(dialog As Form, text As String)
-        Dim all = New List(Of Control)
-        Dim pending As New Stack(Of Control)(dialog.Controls.Cast(Of Control)())
-        While pending.Count > 0
-            Dim c = pending.Pop()
-            If TypeOf c Is Button AndAlso c.Text = text Then CType(c, Button).PerformClick() : Return
-            For Each child As Control In c.Controls
-                pending.Push(child)
-            Next
-        End While
-        Throw New InvalidOperationException("no button " & text & " on " & dialog.Text)
+        Buttons(dialog).First(Function(b) b.Text = text).PerformClick()
+    End Sub
+
+    ''' <summary>Answers the save dialog with a path, then the confirmation that follows with OK.</summary>
+    Public Sub SaveAs(path As String)
+        OnNextDialog(Sub(d)
+                         Dim all As New List(Of Control)
+                         Dim pending As New Stack(Of Control)(d.Controls.Cast(Of Control)())
+                         While pending.Count > 0
+                             Dim c = pending.Pop()
+                             all.Add(c)
+                             c.Controls.Cast(Of Control)().ToList().ForEach(Sub(child) pending.Push(child))
+                         End While
+                         all.First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso Not c.Text.Contains("*")).Text = path
+                         ClickButton(d, "Save")
+                         OnNextDialog(Sub(m) ClickButton(m, "OK"), d)
+                     End Sub)
     End Sub
 
 End Module

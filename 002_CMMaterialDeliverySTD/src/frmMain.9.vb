@@ -365,12 +365,12 @@ Partial Public Class frmMain
                         Dim strFilter As String
                         strFilter = ""
                         strFilter += "        cUse = true    "                                                                 '        cUse = true
-                        ' The codes go in without quotes, so the filter expression reads them as
-                        ' numeric literals. This is a BindingSource filter in DataColumn
+                        ' The codes go in as quoted string literals, as in the 絞込 filter, since
+                        ' they may hold letters. This is a BindingSource filter in DataColumn
                         ' expression syntax, applied to rows already loaded; nothing is reread
                         ' from the database.
-                        strFilter += "    AND cCm_code_advertiser_id   = " & Trim(txtbMetaData_Line01.Text) & "  "
-                        strFilter += "    AND cCm_code_material_id     = " & Trim(txtbMetaData_Line02.Text) & "  "
+                        strFilter += "    AND cCm_code_advertiser_id   = '" & Trim(txtbMetaData_Line01.Text).Replace("'", "''") & "'  "
+                        strFilter += "    AND cCm_code_material_id     = '" & Trim(txtbMetaData_Line02.Text).Replace("'", "''") & "'  "
                         bindsMetadata.Filter = strFilter
 
                     Case Else

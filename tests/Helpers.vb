@@ -93,3 +93,19 @@ Public Module Dialogs
     End Sub
 
 End Module
+
+Public Module MessageLoop
+    ''' <summary>Runs a message loop until it is idle, as the program's own loop does between events.</summary>
+    Public Sub Pump()
+        Using idle As New Form With {.ShowInTaskbar = False, .Opacity = 0}
+            Dim timer As New Timer With {.Interval = 200}
+            AddHandler timer.Tick, Sub()
+                                       timer.Stop()
+                                       idle.Close()
+                                   End Sub
+            timer.Start()
+            idle.ShowDialog()
+            timer.Dispose()
+        End Using
+    End Sub
+End Module

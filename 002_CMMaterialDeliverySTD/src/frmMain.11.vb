@@ -152,19 +152,27 @@ Partial Public Class frmMain
 
             My.Application.DoEvents()
 
-            ' The reload rebuilds the grid from the table, so the values shown afterwards are what
-            ' the database holds.
-            subReloadGridCode()
-
-            ' If the reload returns fewer rows, the old index is out of range and the exception
-            ' ends in the Catch below.
-            grddatCode.CurrentCell = grddatCode.Item(strPositionBeforeColumn, strPositionBeforeRow)
-
             ' Text is a String, so -1 is stored as "-1".
             txtbCode_ChkAddRow.Text = -1
             txtbCode_ChkChengeRow.Text = -1
 
             My.Application.DoEvents()
+
+            ' The reload rebuilds the grid from the table, so the values shown afterwards are what
+            ' the database holds. The grid is still inside its own cell change here, and DoEvents
+            ' calls run posted messages at once, so the reload waits for the application to be idle
+            ' rather than pulling the columns away underneath the grid.
+            Dim reload As EventHandler = Nothing
+            reload = Sub()
+                         RemoveHandler Application.Idle, reload
+                         subReloadGridCode()
+                         ' If the reload returns fewer rows, the old index is out of range and the
+                         ' cursor stays where the reload left it.
+                         If strPositionBeforeRow < grddatCode.RowCount Then
+                             grddatCode.CurrentCell = grddatCode.Item(strPositionBeforeColumn, strPositionBeforeRow)
+                         End If
+                     End Sub
+            AddHandler Application.Idle, reload
 
         Catch ex As Exception
             Debug.WriteLine("========▼▼▼▼========")

@@ -94,15 +94,13 @@ Partial Public Class frmMain
                 If .Rows.Count > 0 Then
                     .Columns.Clear()
                     .DataSource = Nothing               ' カラムを初期化
-                    .DefaultCellStyle = Nothing         'DataGridView で使用する既定のセル スタイルを取得または設定します。
-                    .RowHeadersDefaultCellStyle = Nothing 'DataGridView 中の行ヘッダー セルに使用する既定のセル スタイルを取得または設定します。
+                    ' The cell styles are left as they are: Mono's DataGridView does not fall back
+                    ' to its default styles when one is set to Nothing, and then fails to paint.
                     .RowHeadersVisible = True           '行ヘッダー セルの表示状態を取得または設定します。
                     .RowTemplate.Height = 21
-                    .ColumnHeadersDefaultCellStyle = Nothing
                     .ColumnHeadersVisible = True        '列ヘッダーの表示状態を取得または設定します。
                     .ColumnHeadersHeight = 23
                     .TopLeftHeaderCell = Nothing
-                    .AlternatingRowsDefaultCellStyle = Nothing 'DataGridView で使用する既定の代替行セル スタイルを取得または設定します。
                     .AdvancedCellBorderStyle.All = DataGridViewAdvancedCellBorderStyle.Single
                     .GridColor = SystemColors.ControlDark
                     .Refresh()

@@ -23,6 +23,15 @@ Namespace My
 #End If
 #End Region
 
+        ' Mono's settings provider writes a setting that was never assigned as an empty value,
+        ' which then replaces its default at the next start; so each one is assigned before saving.
+        Public Overrides Sub Save()
+            For Each value As Global.System.Configuration.SettingsPropertyValue In Me.PropertyValues
+                value.PropertyValue = value.PropertyValue
+            Next
+            MyBase.Save()
+        End Sub
+
         Public Shared ReadOnly Property [Default]() As MySettings
             Get
 

@@ -71,14 +71,20 @@ Public Class MetadataTests
         CallPrivate(form, "btnMetaData_SaveDBXML_Click", form, EventArgs.Empty)
     End Sub
 
+    ''' <summary>Shows the form and saves AB12/CD3456 and 1234/567890 ("SECOND") through DB保存.</summary>
+    Private Shared Sub ShowWithTwoRecords(form As Object)
+        form.Show()
+        FillRecord(form, "AB12", "CD3456")
+        Save(form)
+        FillRecord(form, "1234", "567890")
+        Field(Of TextBox)(form, "txtbMetaData_Line03").Text = "SECOND"
+        Save(form)
+    End Sub
+
     <Fact>
     Public Sub S6_SaveOfADuplicate_YesOverwrites_NoNarrowsTheGridToIt()
         Using form As New CM_Material_Delivery_STD.frmMain()
-            form.Show()
-            FillRecord(form, "AB12", "CD3456")
-            Save(form)
-            FillRecord(form, "1234", "567890")
-            Save(form)
+            ShowWithTwoRecords(form)
             FillRecord(form, "AB12", "CD3456")
             Field(Of TextBox)(form, "txtbMetaData_Line03").Text = "NEW NAME"
 
@@ -149,11 +155,7 @@ Public Class MetadataTests
     <Fact>
     Public Sub S5_FilterNarrowsTheGridAndClearRestoresIt()
         Using form As New CM_Material_Delivery_STD.frmMain()
-            form.Show()
-            FillRecord(form, "AB12", "CD3456")
-            Save(form)
-            FillRecord(form, "1234", "567890")
-            Save(form)
+            ShowWithTwoRecords(form)
             Dim picker = Field(Of ComboBox)(form, "cmbbxMetaDataSerchFieldMain")
             picker.SelectedIndex = picker.Items.IndexOf("素材コード")
             Field(Of TextBox)(form, "textbMetaDataSerchStr").Text = "56"
@@ -168,12 +170,7 @@ Public Class MetadataTests
     <Fact>
     Public Sub S7_DoubleClickedRowFillsTheBoxes()
         Using form As New CM_Material_Delivery_STD.frmMain()
-            form.Show()
-            FillRecord(form, "AB12", "CD3456")
-            Save(form)
-            FillRecord(form, "1234", "567890")
-            Field(Of TextBox)(form, "txtbMetaData_Line03").Text = "SECOND"
-            Save(form)
+            ShowWithTwoRecords(form)
             Grid(form).CurrentCell = Grid(form)(3, 0)
             CallPrivate(form, "grddatMetaData_DoubleClick", form, EventArgs.Empty)
             Assert.Equal("AB12", Field(Of TextBox)(form, "txtbMetaData_Line01").Text)
@@ -185,11 +182,7 @@ Public Class MetadataTests
     <Fact>
     Public Sub S8_DeleteRowMarksItUnused()
         Using form As New CM_Material_Delivery_STD.frmMain()
-            form.Show()
-            FillRecord(form, "AB12", "CD3456")
-            Save(form)
-            FillRecord(form, "1234", "567890")
-            Save(form)
+            ShowWithTwoRecords(form)
             Grid(form).CurrentCell = Grid(form)(3, 1)
             OnNextDialog(Sub(d) ClickButton(d, "Yes"))
             CallPrivate(form, "btnMetaDataSerchDelRow_Click", form, EventArgs.Empty)

@@ -76,8 +76,18 @@ Public Module Dialogs
         Buttons(dialog).First(Function(b) b.Text = text).PerformClick()
     End Sub
 
+    ''' <summary>Answers the next message box with OK; the list gets its caption.</summary>
+    Public Function OkOnNextMessage(Optional after As Form = Nothing) As List(Of String)
+        Dim captions As New List(Of String)
+        OnNextDialog(Sub(d)
+                         captions.Add(d.Text)
+                         ClickButton(d, "OK")
+                     End Sub, after)
+        Return captions
+    End Function
+
     ''' <summary>Answers the save dialog with a path, then the confirmation that follows with OK.</summary>
-    Public Sub SaveAs(path As String)
+    Public Sub SaveAs(path As String, Optional andThen As Action(Of Form) = Nothing)
         OnNextDialog(Sub(d)
                          Dim all As New List(Of Control)
                          Dim pending As New Stack(Of Control)(d.Controls.Cast(Of Control)())
@@ -88,7 +98,10 @@ Public Module Dialogs
                          End While
                          all.First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso Not c.Text.Contains("*")).Text = path
                          ClickButton(d, "Save")
-                         OnNextDialog(Sub(m) ClickButton(m, "OK"), d)
+                         OnNextDialog(Sub(m)
+                                          ClickButton(m, "OK")
+                                          If andThen IsNot Nothing Then andThen(m)
+                                      End Sub, d)
                      End Sub)
     End Sub
 

@@ -102,6 +102,24 @@ Public Class MetadataTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub S6_ASaveThatFailsIsReportedAndStaysUnsaved()
+        Using form As New CM_Material_Delivery_STD.frmMain()
+            form.Show()
+            FillRecord(form, "AB12", "CD3456")
+            ' The server can no longer be reached.
+            Settings()("DbConnect_Port") = "1"
+            Try
+                Dim seen = OkOnNextMessage()
+                Save(form)
+                Assert.Equal({"CM Material Delivery Error"}, seen)
+                Assert.Equal("1", Field(Of TextBox)(form, "txtbMetadataSaveChk01").Text)
+            Finally
+                Settings()("DbConnect_Port") = "3306"
+            End Try
+        End Using
+    End Sub
+
     Private Shared Function Validate(ParamArray changes() As Object) As String
         Using form As New CM_Material_Delivery_STD.frmMain()
             FillRecord(form, "AB12", "CD3456")
@@ -176,6 +194,15 @@ Public Class MetadataTests
             Assert.Equal("AB12", Field(Of TextBox)(form, "txtbMetaData_Line01").Text)
             Assert.Equal("CM NAME", Field(Of TextBox)(form, "txtbMetaData_Line03").Text)
             Assert.Equal("20260101120000", Field(Of TextBox)(form, "txtbMetaData_Line26").Text)
+
+            ' A NULL cell loads as an empty box, and the whole row is loaded.
+            Query("UPDATE cm_cmmetadata_main SET cCm_original_name = NULL WHERE cCm_code_advertiser_id = '1234'", db.Schema)
+            CallPrivate(form, "subSetReloadSetting")
+            Grid(form).CurrentCell = Grid(form)(3, 1)
+            CallPrivate(form, "grddatMetaData_DoubleClick", form, EventArgs.Empty)
+            Assert.Equal("1234", Field(Of TextBox)(form, "txtbMetaData_Line01").Text)
+            Assert.Equal("", Field(Of TextBox)(form, "txtbMetaData_Line04").Text)
+            Assert.Equal("0", Field(Of TextBox)(form, "txtbMetadataSaveChk01").Text)
         End Using
     End Sub
 
@@ -240,6 +267,15 @@ Public Class MetadataTests
         Finally
             IO.File.Delete(file)
         End Try
+
+        ' A file that cannot be written is reported.
+        Dim seen As List(Of String) = Nothing
+        Using form As New CM_Material_Delivery_STD.frmMain()
+            FillRecord(form, "AB12", "CD3456")
+            SaveAs("/proc/cm.xml", Sub(m) seen = OkOnNextMessage(m))
+            CallPrivate(form, "btnMetaData_ExportXML_Click", form, EventArgs.Empty)
+        End Using
+        Assert.Equal({"CM Material Delivery Error"}, seen)
     End Sub
 
     <Fact>
@@ -253,10 +289,10 @@ Public Class MetadataTests
     End Sub
 
     <Fact>
-    Public Sub S10_CsvExportHasTheServerWriteTheTable()
+    Public Sub S10_CsvExportWritesTheTableToTheChosenFile()
+        ' A folder of the user's own, which the database server may not write to.
         Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(dir)
-        Shell("chmod 777 " & dir, AppWinStyle.Hide, True)
         Dim file = IO.Path.Combine(dir, "out.csv")
         Try
             Using form As New CM_Material_Delivery_STD.frmMain()

@@ -107,19 +107,17 @@ Partial Public Class frmMain
             My.Application.DoEvents()
             '----------------------------------------------------------
         Catch ex As Exception
-            ' Debug.WriteLine is compiled only into DEBUG builds. In a release build every
-            ' exception caught in this form is dropped silently and the user sees no message.
+            ' A failed check or registration is shown to the user.
             System.Diagnostics.Debug.WriteLine("========▼▼▼▼========")
             System.Diagnostics.Debug.WriteLine("ex-|" & ex.ToString & "|-")
             System.Diagnostics.Debug.WriteLine("========▲▲▲▲========")
+            MsgBox("保存に失敗しました" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, My.Application.Info.Title & " Error")
         End Try
     End Sub
 
     ''' <summary>
-    ''' Copies the current metadata row into the edit boxes. A NULL cell comes back as DBNull, which
-    ''' cannot convert to String. The exception stops the copy partway, so earlier boxes are
-    ''' overwritten and later ones keep their old text. With no current row, CurrentRow is Nothing
-    ''' and nothing is copied.
+    ''' Copies the current metadata row into the edit boxes. A NULL cell comes back as DBNull and is
+    ''' copied as empty text. With no current row, CurrentRow is Nothing and nothing is copied.
     ''' </summary>
     Private Sub grddatMetaData_DoubleClick(sender As Object, e As EventArgs) Handles grddatMetaData.DoubleClick
         Try
@@ -153,39 +151,39 @@ Partial Public Class frmMain
             ' cmmetadata_main. Column 0 is the key, 1 to 32 feed Line01 to Line32, and 33 feeds
             ' the update time. Adding or moving a table column shifts every box, and a result with
             ' fewer than 34 columns throws here.
-            txtbMetaData_Line01.Text = grddatMetaData(1, tmpLine).Value
-            txtbMetaData_Line02.Text = grddatMetaData(2, tmpLine).Value
-            txtbMetaData_Line03.Text = grddatMetaData(3, tmpLine).Value
-            txtbMetaData_Line04.Text = grddatMetaData(4, tmpLine).Value
-            txtbMetaData_Line05.Text = grddatMetaData(5, tmpLine).Value
-            txtbMetaData_Line06.Text = grddatMetaData(6, tmpLine).Value
-            txtbMetaData_Line07.Text = grddatMetaData(7, tmpLine).Value
-            txtbMetaData_Line08.Text = grddatMetaData(8, tmpLine).Value
-            txtbMetaData_Line09.Text = grddatMetaData(9, tmpLine).Value
-            txtbMetaData_Line10.Text = grddatMetaData(10, tmpLine).Value
-            txtbMetaData_Line11.Text = grddatMetaData(11, tmpLine).Value
-            txtbMetaData_Line12.Text = grddatMetaData(12, tmpLine).Value
-            txtbMetaData_Line13.Text = grddatMetaData(13, tmpLine).Value
-            txtbMetaData_Line14.Text = grddatMetaData(14, tmpLine).Value
-            txtbMetaData_Line15.Text = grddatMetaData(15, tmpLine).Value
-            txtbMetaData_Line16.Text = grddatMetaData(16, tmpLine).Value
-            txtbMetaData_Line17.Text = grddatMetaData(17, tmpLine).Value
-            txtbMetaData_Line18.Text = grddatMetaData(18, tmpLine).Value
-            txtbMetaData_Line19.Text = grddatMetaData(19, tmpLine).Value
-            txtbMetaData_Line20.Text = grddatMetaData(20, tmpLine).Value
-            txtbMetaData_Line21.Text = grddatMetaData(21, tmpLine).Value
-            txtbMetaData_Line22.Text = grddatMetaData(22, tmpLine).Value
-            txtbMetaData_Line23.Text = grddatMetaData(23, tmpLine).Value
-            txtbMetaData_Line24.Text = grddatMetaData(24, tmpLine).Value
-            txtbMetaData_Line25.Text = grddatMetaData(25, tmpLine).Value
-            txtbMetaData_Line26.Text = grddatMetaData(26, tmpLine).Value
-            txtbMetaData_Line27.Text = grddatMetaData(27, tmpLine).Value
-            txtbMetaData_Line28.Text = grddatMetaData(28, tmpLine).Value
-            txtbMetaData_Line29.Text = grddatMetaData(29, tmpLine).Value
-            txtbMetaData_Line30.Text = grddatMetaData(30, tmpLine).Value
-            txtbMetaData_Line31.Text = grddatMetaData(31, tmpLine).Value
-            txtbMetaData_Line32.Text = grddatMetaData(32, tmpLine).Value
-            txtbMetaData_DbUpdate.Text = grddatMetaData(33, tmpLine).Value
+            txtbMetaData_Line01.Text = grddatMetaData(1, tmpLine).Value & ""
+            txtbMetaData_Line02.Text = grddatMetaData(2, tmpLine).Value & ""
+            txtbMetaData_Line03.Text = grddatMetaData(3, tmpLine).Value & ""
+            txtbMetaData_Line04.Text = grddatMetaData(4, tmpLine).Value & ""
+            txtbMetaData_Line05.Text = grddatMetaData(5, tmpLine).Value & ""
+            txtbMetaData_Line06.Text = grddatMetaData(6, tmpLine).Value & ""
+            txtbMetaData_Line07.Text = grddatMetaData(7, tmpLine).Value & ""
+            txtbMetaData_Line08.Text = grddatMetaData(8, tmpLine).Value & ""
+            txtbMetaData_Line09.Text = grddatMetaData(9, tmpLine).Value & ""
+            txtbMetaData_Line10.Text = grddatMetaData(10, tmpLine).Value & ""
+            txtbMetaData_Line11.Text = grddatMetaData(11, tmpLine).Value & ""
+            txtbMetaData_Line12.Text = grddatMetaData(12, tmpLine).Value & ""
+            txtbMetaData_Line13.Text = grddatMetaData(13, tmpLine).Value & ""
+            txtbMetaData_Line14.Text = grddatMetaData(14, tmpLine).Value & ""
+            txtbMetaData_Line15.Text = grddatMetaData(15, tmpLine).Value & ""
+            txtbMetaData_Line16.Text = grddatMetaData(16, tmpLine).Value & ""
+            txtbMetaData_Line17.Text = grddatMetaData(17, tmpLine).Value & ""
+            txtbMetaData_Line18.Text = grddatMetaData(18, tmpLine).Value & ""
+            txtbMetaData_Line19.Text = grddatMetaData(19, tmpLine).Value & ""
+            txtbMetaData_Line20.Text = grddatMetaData(20, tmpLine).Value & ""
+            txtbMetaData_Line21.Text = grddatMetaData(21, tmpLine).Value & ""
+            txtbMetaData_Line22.Text = grddatMetaData(22, tmpLine).Value & ""
+            txtbMetaData_Line23.Text = grddatMetaData(23, tmpLine).Value & ""
+            txtbMetaData_Line24.Text = grddatMetaData(24, tmpLine).Value & ""
+            txtbMetaData_Line25.Text = grddatMetaData(25, tmpLine).Value & ""
+            txtbMetaData_Line26.Text = grddatMetaData(26, tmpLine).Value & ""
+            txtbMetaData_Line27.Text = grddatMetaData(27, tmpLine).Value & ""
+            txtbMetaData_Line28.Text = grddatMetaData(28, tmpLine).Value & ""
+            txtbMetaData_Line29.Text = grddatMetaData(29, tmpLine).Value & ""
+            txtbMetaData_Line30.Text = grddatMetaData(30, tmpLine).Value & ""
+            txtbMetaData_Line31.Text = grddatMetaData(31, tmpLine).Value & ""
+            txtbMetaData_Line32.Text = grddatMetaData(32, tmpLine).Value & ""
+            txtbMetaData_DbUpdate.Text = grddatMetaData(33, tmpLine).Value & ""
             ' Cleared only after every box is filled. If a copy above throws, the flag keeps its
             ' earlier value.
             txtbMetadataSaveChk01.Text = "0"
@@ -244,8 +242,7 @@ Partial Public Class frmMain
                 selSql = selSql & "     " & vbCrLf
                 '----------------------------------------------------------
                 tmpLong = 0
-                ' The reload below runs whatever this returns, so the grid shows the table after
-                ' the attempt, whether it succeeded or not.
+                ' A failed update throws to the Catch, which reports it and skips the reload.
                 tmpLong = fncDbMySqlCommand("DatasetName", My.Settings.DbConnect_HostName, My.Settings.DbConnect_Port, My.Settings.DbConnect_ID, My.Settings.DbConnect_PW, My.Settings.DbConnect_Schema, selSql)
                 '----------------------------------------------------------
                 My.Application.DoEvents()
@@ -278,6 +275,7 @@ Partial Public Class frmMain
             System.Diagnostics.Debug.WriteLine("========▼▼▼▼========")
             System.Diagnostics.Debug.WriteLine("ex-|" & ex.ToString & "|-")
             System.Diagnostics.Debug.WriteLine("========▲▲▲▲========")
+            MsgBox("削除に失敗しました" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, My.Application.Info.Title & " Error")
         End Try
     End Sub
 

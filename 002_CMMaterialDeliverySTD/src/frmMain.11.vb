@@ -8,8 +8,8 @@ Partial Public Class frmMain
 
     ''' <summary>
     ''' Writes an edited or added grid row back to the table named in cmbbxCodeSelectTableSub, then
-    ''' reloads the grid and puts the cursor back. Errors are only written to the Debug output; the
-    ''' user sees no message.
+    ''' reloads the grid and puts the cursor back. A failed write is shown to the user, and the row
+    ''' stays marked as changed.
     ''' </summary>
     Private Sub bindsCode_ListChanged(sender As Object, e As ListChangedEventArgs) Handles bindsCode.ListChanged
         Try
@@ -67,7 +67,8 @@ Partial Public Class frmMain
 
 
             ' An event whose NewIndex equals OldIndex is treated as an edit of an existing row.
-            ' Any other change type with a row index reaches the INSERT branch.
+            ' Only an added row reaches the INSERT branch; a row deleted or moved in the list
+            ' writes nothing.
             If e.NewIndex >= 0 And e.OldIndex >= 0 And e.NewIndex = e.OldIndex Then
 
                 ' The last three grid columns are left out of SET. For example, with 8 columns,
@@ -112,7 +113,7 @@ Partial Public Class frmMain
 
             Else
 
-                If e.NewIndex >= 0 Then
+                If e.ListChangedType = ListChangedType.ItemAdded Then
 
                     Const csConstMeisai As Integer = 3
 
@@ -178,6 +179,7 @@ Partial Public Class frmMain
             Debug.WriteLine("========▼▼▼▼========")
             Debug.WriteLine("ex-|" & ex.ToString & "|-")
             Debug.WriteLine("========▲▲▲▲========")
+            MsgBox("保存に失敗しました" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, My.Application.Info.Title & " Error")
         Finally
 
         End Try
@@ -290,6 +292,7 @@ Partial Public Class frmMain
             Debug.WriteLine("========▼▼▼▼========")
             Debug.WriteLine("ex-|" & ex.ToString & "|-")
             Debug.WriteLine("========▲▲▲▲========")
+            MsgBox("削除に失敗しました" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, My.Application.Info.Title & " Error")
         Finally
 
         End Try
@@ -299,7 +302,7 @@ Partial Public Class frmMain
         Try
 
             ' The array must hold at least 28 entries, since indexes up to 27 are read below. A
-            ' shorter array throws and is caught.
+            ' shorter array or a missing template throws, is reported and cancels the job.
             Dim arrstrMetaData As String() = CType(funcTxtbMetadataToArray(), String())
 
             ' A Nothing result fails IsArray. e.Cancel then stops the print job instead of
@@ -408,6 +411,8 @@ Partial Public Class frmMain
             Debug.WriteLine("========▼▼▼▼========")
             Debug.WriteLine("ex-|" & ex.ToString & "|-")
             Debug.WriteLine("========▲▲▲▲========")
+            MsgBox("System Error" & vbNewLine & vbNewLine & ex.Message & vbNewLine, MsgBoxStyle.Critical, My.Application.Info.Title & " System Error")
+            e.Cancel = True
         Finally
 
         End Try

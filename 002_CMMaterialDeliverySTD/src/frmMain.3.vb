@@ -137,7 +137,7 @@ Partial Public Class frmMain
     '-------------------------------------------------------------------------------
     '　機能：Mysqlデータベーステーブル　コマンド処理
     '　引数：strgetSql      : SQL文
-    '　戻値：データ個数      : エラーは(-1)
+    '　戻値：データ個数      : 結果表のない文は(-1)、エラーは呼出し元へ送出
     '-------------------------------------------------------------------------------
     Private Function fncDbMySqlCommand(Optional ByVal strDatasetName As String = "DatasetName" _
                                  , Optional ByVal strgetHost As String = "localhost" _
@@ -174,6 +174,7 @@ Partial Public Class frmMain
             Debug.WriteLine("========▼▼▼▼========")
             Debug.WriteLine("ex-|" & ex.ToString & "|-")
             Debug.WriteLine("========▲▲▲▲========")
+            Throw
         End Try
 
     End Function

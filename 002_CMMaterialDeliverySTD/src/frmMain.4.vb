@@ -81,7 +81,7 @@ Partial Public Class frmMain
                 ' Rows from SHOW TABLE STATUS put Name at index 0 and Comment at index 17. Main
                 ' gets the table comment and Sub the table name. Both are added together, so an
                 ' entry in Main and the entry at the same position in Sub refer to the same table.
-                If Len(Trim(varTmp(8))) > 0 Then
+                If Len(Trim(varTmp(17))) > 0 Then
                     cmbbxCodeSelectTableMain.Items.Add(varTmp(17))
                     cmbbxCodeSelectTableSub.Items.Add(varTmp(0))
                 End If
@@ -296,7 +296,8 @@ Partial Public Class frmMain
             funcXMLExport = strReturn
 
         Catch ex As Exception
-
+            MsgBox("保存に失敗しました" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, My.Application.Info.Title & " Error")
+            funcXMLExport = ""
         Finally
         End Try
 

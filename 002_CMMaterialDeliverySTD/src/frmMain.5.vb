@@ -517,8 +517,8 @@ Partial Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' Unlike frmMain_Resize, the window state is not checked here, so the position is stored
-    ''' whatever the state.
+    ''' As in frmMain_Resize, only the Normal state is stored, so a minimized or maximized window
+    ''' does not replace the size and position to restore.
     ''' </summary>
     Private Sub frmMain_Move(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Move
         '-----------------------------------------------------------------------------
@@ -533,7 +533,7 @@ Partial Public Class frmMain
         Try
             ' Gated on varpubMeShown, so moves raised while the form is being set up, including
             ' the restore in frmMain_Shown, are not written to the settings.
-            If varpubMeShown = True Then
+            If varpubMeShown = True And Me.WindowState = FormWindowState.Normal Then
                 '------------------------------------------------------
                 '	ウィンドウサイズ・ボジション記録
                 '------------------------------------------------------

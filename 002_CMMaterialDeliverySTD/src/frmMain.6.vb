@@ -54,10 +54,10 @@ Partial Public Class frmMain
 
     Private Sub btnSettingSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSettingSave.Click
         Try
-            ' This path saves and reloads without a result message. The return value is not
-            ' checked.
+            ' This path saves and reloads with a message only when the save fails.
             Dim rtn As Boolean : rtn = funcSettingSave("")
             subSetReloadSetting()   '設定の再読み込み
+            If rtn = False Then MsgBox("保存に失敗しました", MsgBoxStyle.Exclamation, My.Application.Info.Title & " 保存確認")
         Catch ex As Exception
             Debug.WriteLine("========▼▼▼▼========")
             Debug.WriteLine("ex-|" & ex.ToString & "|-")
@@ -229,7 +229,7 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Exports a whole table through SELECT ... INTO OUTFILE. Cancelling the file dialog or the
+    ''' Exports a whole table to a CSV file on this machine. Cancelling the file dialog or the
     ''' confirmation leaves without running any query.
     ''' </summary>
     Private Function funcSaveDbToCsv(ByVal strgetTblname As String) As String
@@ -276,21 +276,38 @@ Partial Public Class frmMain
             Dim strSql As String = ""
 
             strSql &= " SELECT * FROM " & strgetTblname & " "
-            ' MySQL writes this file on the database server's host, and the statement fails if the
-            ' file already exists. Backslashes are doubled because MySQL treats "\" as an escape
-            ' inside string literals, so C:\out\a.csv becomes C:\\out\\a.csv.
-            strSql &= " INTO OUTFILE """ & dlgSaveFile01.FileName.Replace("\", "\\") & """ "
-            strSql &= " FIELDS TERMINATED BY ',' "
-            ' Only values that need it are wrapped in double quotes. Commas separate the fields.
-            strSql &= " OPTIONALLY ENCLOSED BY '""';  "
-
-            rcdCount = fncDbMySqlCommand("DatasetName", My.Settings.DbConnect_HostName, My.Settings.DbConnect_Port, My.Settings.DbConnect_ID, My.Settings.DbConnect_PW, My.Settings.DbConnect_Schema, strSql)
+            ' The rows are read here and written on this machine to the chosen file, replacing an
+            ' existing one, in the layout of the server's FIELDS TERMINATED BY ',' OPTIONALLY
+            ' ENCLOSED BY '"': numbers bare, other values in double quotes with \, " and line
+            ' breaks escaped by \, NULL as \N, one line per row, UTF-8.
+            Dim objRows As Object() = fncDbMySqlComArray("dsCsv", My.Settings.DbConnect_HostName, My.Settings.DbConnect_Port, My.Settings.DbConnect_ID, My.Settings.DbConnect_PW, My.Settings.DbConnect_Schema, strSql)
+            rcdCount = objRows.Length
+            Using cSw As New IO.StreamWriter(dlgSaveFile01.FileName, False)
+                For Each objRow As Object() In objRows
+                    Dim strFields As New List(Of String)
+                    For Each objValue As Object In objRow
+                        If IsDBNull(objValue) Then
+                            strFields.Add("\N")
+                        ElseIf TypeOf objValue Is Boolean Then
+                            strFields.Add(If(objValue, "1", "0"))
+                        ElseIf TypeOf objValue Is Date Then
+                            strFields.Add("""" & Format(objValue, "yyyy-MM-dd HH:mm:ss") & """")
+                        ElseIf TypeOf objValue Is String Then
+                            strFields.Add("""" & CStr(objValue).Replace("\", "\\").Replace("""", "\""").Replace(vbLf, "\" & vbLf) & """")
+                        Else
+                            strFields.Add(CStr(objValue))
+                        End If
+                    Next
+                    cSw.Write(String.Join(",", strFields) & vbLf)
+                Next
+            End Using
             Application.DoEvents()      ' 他に処理をゆずる
 
         Catch ex As Exception
             Debug.WriteLine("========▼▼▼▼========")
             Debug.WriteLine("ex-|" & ex.ToString & "|-")
             Debug.WriteLine("========▲▲▲▲========")
+            MsgBox("保存に失敗しました" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, My.Application.Info.Title & " Error")
         End Try
 
         Return strRtn
@@ -483,7 +500,7 @@ Partial Public Class frmMain
                 If obj.Length > 0 Then
                     ' obj(0)(0) is the cCorporation column of the first row. Writing it into
                     ' Line06 fires that box's TextChanged, which sets the save flag.
-                    txtbMetaData_Line06.Text = obj(0)(0)
+                    txtbMetaData_Line06.Text = obj(0)(0) & ""
                 End If
             End If
         Catch ex As Exception

@@ -91,7 +91,7 @@ Partial Public Class frmMain
                     ' Only the first column of the first row is used. If several active rows share
                     ' the code, the others are ignored. With Option Strict Off the row is indexed
                     ' late bound, so its element type is resolved at run time.
-                    txtbMetaData_Line08.Text = serchData(0)(0)
+                    txtbMetaData_Line08.Text = serchData(0)(0) & ""
 
                 End If
 
@@ -209,7 +209,7 @@ Partial Public Class frmMain
                     ' Writing the name into Line10 raises Line10's TextChanged, which only sets
                     ' the unsaved flag again. If that handler ever starts its own lookup, the two
                     ' fields will drive each other.
-                    txtbMetaData_Line10.Text = serchData(0)(0)
+                    txtbMetaData_Line10.Text = serchData(0)(0) & ""
 
                 End If
 
@@ -333,7 +333,7 @@ Partial Public Class frmMain
 
                     ' This write raises Line13's TextChanged, which only sets the unsaved flag. A
                     ' lookup added there would chain from this one.
-                    txtbMetaData_Line13.Text = serchData(0)(0)
+                    txtbMetaData_Line13.Text = serchData(0)(0) & ""
 
                 End If
 
@@ -444,7 +444,7 @@ Partial Public Class frmMain
 
                     ' This write raises Line15's TextChanged, which only sets the unsaved flag. A
                     ' lookup added there would chain from this one.
-                    txtbMetaData_Line15.Text = serchData(0)(0)
+                    txtbMetaData_Line15.Text = serchData(0)(0) & ""
 
                 End If
 
@@ -557,7 +557,7 @@ Partial Public Class frmMain
 
                     ' This write raises Line17's TextChanged, which only sets the unsaved flag. A
                     ' lookup added there would chain from this one.
-                    txtbMetaData_Line17.Text = serchData(0)(0)
+                    txtbMetaData_Line17.Text = serchData(0)(0) & ""
 
                 End If
 
@@ -667,7 +667,7 @@ Partial Public Class frmMain
 
                     ' This write raises Line19's TextChanged, which only sets the unsaved flag. A
                     ' lookup added there would chain from this one.
-                    txtbMetaData_Line19.Text = serchData(0)(0)
+                    txtbMetaData_Line19.Text = serchData(0)(0) & ""
 
                 End If
 

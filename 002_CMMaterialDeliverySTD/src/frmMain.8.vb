@@ -55,7 +55,7 @@ Partial Public Class frmMain
                 If objDbMySqlDr.Length > 0 Then
                     ' Writing the name here raises that field's TextChanged, which sets the
                     ' unsaved flag again. When no active row matches, the old name stays in place.
-                    txtbMetaData_Line21.Text = objDbMySqlDr(0)(0)
+                    txtbMetaData_Line21.Text = objDbMySqlDr(0)(0) & ""
                 End If
             End If
         Catch ex As Exception
@@ -126,7 +126,7 @@ Partial Public Class frmMain
                 strSelect &= "     AND cCm_caption_existenceCode   = '" & MySqlHelper.EscapeString(strSerchCode) & "'     " & vbNewLine
                 Dim objDbMySqlDr As Object() = fncDbMySqlComArray("dsSerch", My.Settings.DbConnect_HostName, My.Settings.DbConnect_Port, My.Settings.DbConnect_ID, My.Settings.DbConnect_PW, My.Settings.DbConnect_Schema, strSelect)
                 If objDbMySqlDr.Length > 0 Then
-                    txtbMetaData_Line24.Text = objDbMySqlDr(0)(0)
+                    txtbMetaData_Line24.Text = objDbMySqlDr(0)(0) & ""
                 End If
             End If
         Catch ex As Exception

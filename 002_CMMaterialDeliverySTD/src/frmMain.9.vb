@@ -525,12 +525,12 @@ Partial Public Class frmMain
             Call subCheckCcc4ForSave(strAryMetadata(8), strAryMetadata(7))
             Call subCheckCcc4ForSave(strAryMetadata(10), strAryMetadata(9))
         Catch ex As Exception
-            ' Every failure in the save ends here, including one after the INSERT or UPDATE has
-            ' already run. It is only written with Debug.WriteLine, which exists only in DEBUG
-            ' builds, so the user sees no message and earlier writes stay in the database.
+            ' Every failure in the save ends here, a failed query included, and is shown to the
+            ' user. Writes that ran before it stay in the database.
             Debug.WriteLine("========▼▼▼▼========")
             Debug.WriteLine("ex-|" & ex.ToString & "|-")
             Debug.WriteLine("========▲▲▲▲========")
+            MsgBox("保存に失敗しました" & vbCrLf & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, My.Application.Info.Title & " Error")
         End Try
 
     End Sub

@@ -60,7 +60,7 @@ Public Class frmMain
     ''' Sends each data row of a CSV array as one INSERT ... SET into schema.prefix plus the table
     ''' name. Row 0 must be the header naming the table's columns. Returns True once the loop ends,
     ''' including for an empty or header-only array. Returns False when anything throws, such as a
-    ''' Nothing array from funcCsvRead.
+    ''' Nothing array from funcCsvRead or a failed INSERT.
     ''' </summary>
     Private Function fncDbSetData(ByVal arygetCsvReadData As Array(), ByVal strgetTblNameNoprefix As String) As Boolean
 
@@ -111,8 +111,8 @@ Public Class frmMain
                     strSql &= " ; " & vbCrLf
 
                     ' The returned count is not checked. A failed INSERT is logged to txtbrLogView
-                    ' by fncDbMySqlCommand and the loop carries on, so this function can still
-                    ' return True.
+                    ' by fncDbMySqlCommand and thrown, which ends the import with False; rows
+                    ' already sent stay inserted.
                     Dim intCnt As Long = fncDbMySqlCommand("dsSetup" _
                                                          , Trim(textbSettingHostName.Text) _
                                                          , Trim(textbSettingPort.Text) _
@@ -205,13 +205,15 @@ Public Class frmMain
                 sqlConnection.Open()
                 sqlCommand.ExecuteNonQuery()
 
-                sqlConnection.Close()
                 My.Application.DoEvents()
             Catch ex As Exception
                 Debug.WriteLine("========▼▼▼▼========")
                 Debug.WriteLine("ex-|" & ex.ToString & "|-")
                 Debug.WriteLine("========▲▲▲▲========")
                 AggregatError &= "スキーマーの作成に失敗しました" & vbCrLf
+            Finally
+                ' The connection is closed whether or not CREATE DATABASE succeeded.
+                If sqlConnection IsNot Nothing Then sqlConnection.Close()
             End Try
             My.Application.DoEvents()
             barpProgressBar.Value = 2
@@ -235,9 +237,9 @@ Public Class frmMain
                 strSql &= " 	) ENGINE=InnoDB AUTO_INCREMENT=4 DEFAULT CHARSET=utf8 COMMENT='音声区分'    " & vbCrLf
                 strSql &= "  " & vbCrLf
 
-                ' fncDbMySqlCommand catches SQL errors itself and returns -1, so this Catch fires
-                ' only for errors raised outside it. A failing CREATE TABLE, for example when the
-                ' table already exists, is shown in the log box but adds nothing to AggregatError.
+                ' fncDbMySqlCommand shows a failing statement in the log box and throws it, so a
+                ' failing CREATE TABLE, for example when the table already exists, adds its line
+                ' to AggregatError here, as every table step below does.
                 intRetCount = fncDbMySqlCommand("dsSetup" _
                                                       , Trim(textbSettingHostName.Text) _
                                                       , Trim(textbSettingPort.Text) _
@@ -779,8 +781,8 @@ Public Class frmMain
                     , strSql)
 
             ' The count is the number of tables in the schema. An empty schema gives 0, and a
-            ' missing schema or a failed connection gives -1. The notice therefore appears only
-            ' when the schema holds at least one table.
+            ' missing schema or a failed connection throws into the Catch below. The notice
+            ' therefore appears only when the schema holds at least one table.
             If intRetcode > 0 Then
                 'すでに存在している
                 txtbrLogView.Text &= "すでにスキーマが存在しています" & vbCrLf
@@ -859,8 +861,8 @@ Public Class frmMain
 
     ''' <summary>
     ''' Runs any SQL through a MySqlDataAdapter and returns the row count of the first result table.
-    ''' It returns -1 when the statement fails or returns no result set, as CREATE and INSERT do.
-    ''' Errors never leave this function; they go to the debug output and to txtbrLogView.
+    ''' It returns -1 when the statement returns no result set, as CREATE and INSERT do. Errors go to
+    ''' the debug output and to txtbrLogView, and are then thrown to the caller.
     ''' </summary>
     Public Function fncDbMySqlCommand(Optional strDatasetName As String = "DatasetName", _
                                       Optional ByVal strgetHost As String = "localhost", _
@@ -943,6 +945,7 @@ Public Class frmMain
                     txtbrLogView.Text &= "新しいスキーマーです Good!!" & vbCrLf
 
                 End If
+                Throw
 
             End Try
             ' Fill adds no table when the statement returns no result set, so return_value stays
@@ -956,6 +959,7 @@ Public Class frmMain
             Debug.WriteLine("========▼▼▼▼========")
             Debug.WriteLine("ex-|" & ex.ToString & "|-")
             Debug.WriteLine("========▲▲▲▲========")
+            Throw
 
         End Try
 

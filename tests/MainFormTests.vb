@@ -67,7 +67,7 @@ Public Class MainFormTests
             Field(Of NumericUpDown)(form, "numupdnMetaData_PrnLbl_Top").Value = 20
             ' ラベル印刷 hands the offsets to the print control and opens the preview, closed here.
             OnNextDialog(Sub(d) d.Close())
-            CallPrivate(form, "btnMetaData_Prn_Click", form, EventArgs.Empty)
+            CallPrivate(form, "btnMetaData_PrnLbl_Click", form, EventArgs.Empty)
             Dim shifted = PrintLabel(form)
             ' Below the date line, the shifted page is the plain one moved 30 right and 20 down.
             Assert.Equal(Pixels(named, 0, 55, 800, 500), Pixels(shifted, 30, 75, 800, 500))

@@ -169,7 +169,7 @@ Public Class frmMain
             End If
 
             Dim strgetCsvPath As String
-            Dim dblRetCount As Boolean
+            Dim blnSetDataResult As Boolean
             Dim intRetCount As Long
 
 
@@ -259,8 +259,8 @@ Public Class frmMain
                 ' the table to exist.
                 strgetCsvPath = strCsvFolder & "01-10-audio_format.csv"
                 aryCsvData = funcCsvRead(strgetCsvPath)
-                dblRetCount = fncDbSetData(aryCsvData, "audio_format")
-                If dblRetCount = False Then
+                blnSetDataResult = fncDbSetData(aryCsvData, "audio_format")
+                If blnSetDataResult = False Then
                     AggregatError &= "テーブル audio_format のデータ取り込みに失敗しました" & vbCrLf
                 End If
             Catch ex As Exception
@@ -342,8 +342,8 @@ Public Class frmMain
             Try
                 strgetCsvPath = strCsvFolder & "03-10-cm_caption_existence.csv"
                 aryCsvData = funcCsvRead(strgetCsvPath)
-                dblRetCount = fncDbSetData(aryCsvData, "cm_caption_existence")
-                If dblRetCount = False Then
+                blnSetDataResult = fncDbSetData(aryCsvData, "cm_caption_existence")
+                If blnSetDataResult = False Then
                     AggregatError &= "テーブル cm_caption_existence のデータ取り込みに失敗しました" & vbCrLf
                 End If
             Catch ex As Exception
@@ -389,8 +389,8 @@ Public Class frmMain
             Try
                 strgetCsvPath = strCsvFolder & "04-10-cm_meta_version_number.csv"
                 aryCsvData = funcCsvRead(strgetCsvPath)
-                dblRetCount = fncDbSetData(aryCsvData, "cm_meta_version_number")
-                If dblRetCount = False Then
+                blnSetDataResult = fncDbSetData(aryCsvData, "cm_meta_version_number")
+                If blnSetDataResult = False Then
                     AggregatError &= "テーブル cm_meta_version_number のデータ取り込みに失敗しました" & vbCrLf
                 End If
             Catch ex As Exception
@@ -440,8 +440,8 @@ Public Class frmMain
             Try
                 strgetCsvPath = strCsvFolder & "05-10-media_type.csv"
                 aryCsvData = funcCsvRead(strgetCsvPath)
-                dblRetCount = fncDbSetData(aryCsvData, "media_type")
-                If dblRetCount = False Then
+                blnSetDataResult = fncDbSetData(aryCsvData, "media_type")
+                If blnSetDataResult = False Then
                     AggregatError &= "テーブル media_type のデータ取り込みに失敗しました" & vbCrLf
                 End If
             Catch ex As Exception
@@ -491,8 +491,8 @@ Public Class frmMain
                 strgetCsvPath = strCsvFolder & "06-10-tc_count_mode.csv"
 
                 aryCsvData = funcCsvRead(strgetCsvPath)
-                dblRetCount = fncDbSetData(aryCsvData, "tc_count_mode")
-                If dblRetCount = False Then
+                blnSetDataResult = fncDbSetData(aryCsvData, "tc_count_mode")
+                If blnSetDataResult = False Then
                     AggregatError &= "テーブル tc_count_mode のデータ取り込みに失敗しました" & vbCrLf
                 End If
             Catch ex As Exception
@@ -540,8 +540,8 @@ Public Class frmMain
             Try
                 strgetCsvPath = strCsvFolder & "07-10-video_aspect_retio.csv"
                 aryCsvData = funcCsvRead(strgetCsvPath)
-                dblRetCount = fncDbSetData(aryCsvData, "video_aspect_retio")
-                If dblRetCount = False Then
+                blnSetDataResult = fncDbSetData(aryCsvData, "video_aspect_retio")
+                If blnSetDataResult = False Then
                     AggregatError &= "テーブル video_aspect_retio のデータ取り込みに失敗しました" & vbCrLf
                 End If
             Catch ex As Exception
@@ -589,8 +589,8 @@ Public Class frmMain
             Try
                 strgetCsvPath = strCsvFolder & "08-10-video_definitio_mode.csv"
                 aryCsvData = funcCsvRead(strgetCsvPath)
-                dblRetCount = fncDbSetData(aryCsvData, "video_definitio_mode")
-                If dblRetCount = False Then
+                blnSetDataResult = fncDbSetData(aryCsvData, "video_definitio_mode")
+                If blnSetDataResult = False Then
                     AggregatError &= "テーブル video_definitio_mode のデータ取り込みに失敗しました" & vbCrLf
                 End If
             Catch ex As Exception

@@ -43,8 +43,8 @@ Partial Public Class frmMain
 
             ' The cell is kept here because subReloadGridCode refills the grid, and the cursor is
             ' put back afterwards.
-            Dim strPositionBeforeRow As Integer = grddatCode.CurrentCell.RowIndex
-            Dim strPositionBeforeColumn As Integer = grddatCode.CurrentCell.ColumnIndex
+            Dim intPositionBeforeRow As Integer = grddatCode.CurrentCell.RowIndex
+            Dim intPositionBeforeColumn As Integer = grddatCode.CurrentCell.ColumnIndex
 
 
             ' Both arrays are filled by column position. Index 0 is the cKey value used in the
@@ -169,8 +169,8 @@ Partial Public Class frmMain
                          subReloadGridCode()
                          ' If the reload returns fewer rows, the old index is out of range and the
                          ' cursor stays where the reload left it.
-                         If strPositionBeforeRow < grddatCode.RowCount Then
-                             grddatCode.CurrentCell = grddatCode.Item(strPositionBeforeColumn, strPositionBeforeRow)
+                         If intPositionBeforeRow < grddatCode.RowCount Then
+                             grddatCode.CurrentCell = grddatCode.Item(intPositionBeforeColumn, intPositionBeforeRow)
                          End If
                      End Sub
             AddHandler Application.Idle, reload
@@ -228,8 +228,8 @@ Partial Public Class frmMain
         Try
 
 
-            Dim strPositionBeforeRow As Integer = grddatCode.CurrentCell.RowIndex
-            Dim strPositionBeforeColumn As Integer = grddatCode.CurrentCell.ColumnIndex
+            Dim intPositionBeforeRow As Integer = grddatCode.CurrentCell.RowIndex
+            Dim intPositionBeforeColumn As Integer = grddatCode.CurrentCell.ColumnIndex
 
 
             Dim arrstrFieldName(grddatCode.ColumnCount - 1) As String
@@ -279,8 +279,8 @@ Partial Public Class frmMain
 
             ' The cursor moves to the row above. When the first row was deleted, the cell the
             ' reload leaves current is kept.
-            If strPositionBeforeRow > 0 Then
-                grddatCode.CurrentCell = grddatCode.Item(strPositionBeforeColumn, (strPositionBeforeRow - 1))
+            If intPositionBeforeRow > 0 Then
+                grddatCode.CurrentCell = grddatCode.Item(intPositionBeforeColumn, (intPositionBeforeRow - 1))
             End If
 
             txtbCode_ChkAddRow.Text = -1

@@ -395,7 +395,7 @@ Partial Public Class frmMain
     End Sub
     Private Sub subReloadGridCode()
         Try
-            Dim lonReturn As Long
+            Dim lngReturn As Long
             Dim strSelect As String
             strSelect = ""
             strSelect &= "    SELECT   "
@@ -407,7 +407,7 @@ Partial Public Class frmMain
             ' lookups select with cUse = '1'.
             strSelect &= "        cUse = true    "
             strSelect &= ""
-            lonReturn = fncDbMySqlLoad(grddatCode, bindsCode, "dsCode", My.Settings.DbConnect_HostName, My.Settings.DbConnect_Port, My.Settings.DbConnect_ID, My.Settings.DbConnect_PW, My.Settings.DbConnect_Schema, strSelect)
+            lngReturn = fncDbMySqlLoad(grddatCode, bindsCode, "dsCode", My.Settings.DbConnect_HostName, My.Settings.DbConnect_Port, My.Settings.DbConnect_ID, My.Settings.DbConnect_PW, My.Settings.DbConnect_Schema, strSelect)
             ' Rows can be neither added nor deleted directly in the grid. Column reordering is
             ' also off, so the hidden-column positions below stay valid.
             grddatCode.AllowUserToAddRows = False

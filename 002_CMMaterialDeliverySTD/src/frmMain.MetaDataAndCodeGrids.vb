@@ -11,14 +11,14 @@ Partial Public Class frmMain
     ''' check asks the user and, on Yes, inserts the code and name as active. Any other result
     ''' leaves the table unchanged.
     ''' </summary>
-    Private Sub subCheckCcc4ForSave(Optional syrgetCode As String = "",
+    Private Sub subCheckCcc4ForSave(Optional strgetCode As String = "",
                                     Optional strgetName As String = ""
                                     )
         Try
             ' Both arguments must be non-empty or the sub returns at once. Or evaluates both
             ' sides, so an explicit Nothing for either argument throws on .Length and lands in the
             ' Catch instead.
-            If (syrgetCode.Length <= 0) Or (strgetName.Length <= 0) Then
+            If (strgetCode.Length <= 0) Or (strgetName.Length <= 0) Then
                 Exit Sub
             End If
             '----------------------------------------------------------
@@ -44,7 +44,7 @@ Partial Public Class frmMain
             selSql = selSql & "        cUse = true    "
             ' EscapeString escapes the code for use inside the literal; the single quotes come
             ' from this line.
-            selSql = selSql & "    AND cCcc4   = '" & MySqlHelper.EscapeString(syrgetCode) & "'  "
+            selSql = selSql & "    AND cCcc4   = '" & MySqlHelper.EscapeString(strgetCode) & "'  "
             selSql = selSql & "    ; "
             selSql = selSql & "  "
             '----------------------------------------------------------
@@ -57,7 +57,7 @@ Partial Public Class frmMain
                 '----------------------------------------------------------
                 tmpMsg = MsgBox(
                              "　新しい事業者コードを入力しました　" & vbCrLf &
-                             "　コード：　" & syrgetCode & vbCrLf &
+                             "　コード：　" & strgetCode & vbCrLf &
                              "　名称　：　" & strgetName & vbCrLf &
                              vbCrLf & vbCrLf &
                              "　　登録しますか？" & vbCrLf,
@@ -80,7 +80,7 @@ Partial Public Class frmMain
                     selSql = selSql & " 		)									" & vbCrLf
                     selSql = selSql & " 	VALUES									" & vbCrLf
                     selSql = selSql & " 		(									" & vbCrLf
-                    selSql = selSql & " 			'" & MySqlHelper.EscapeString(syrgetCode) & "'	" & vbCrLf
+                    selSql = selSql & " 			'" & MySqlHelper.EscapeString(strgetCode) & "'	" & vbCrLf
                     selSql = selSql & " 		,	'" & MySqlHelper.EscapeString(strgetName) & "'	" & vbCrLf
                     ' Now is read separately for cDateUpdate and cDateMake, so the two can differ
                     ' by a second if the clock ticks between them. The format is MySQL's DATETIME

@@ -31,7 +31,7 @@ Partial Public Class frmMain
         End Try
     End Function
 
-    Private Sub btnMetaData_Prn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMetaData_PrnLbl.Click
+    Private Sub btnMetaData_PrnLbl_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnMetaData_PrnLbl.Click
 
 
         Try

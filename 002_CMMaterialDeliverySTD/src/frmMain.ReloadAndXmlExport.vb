@@ -98,7 +98,7 @@ Partial Public Class frmMain
     ''' <summary>SplitContainerの位置変更後強制再描画を行う</summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub SplitContainer1_Panel1_Paint(sender As Object, e As PaintEventArgs) _
+    Private Sub spltcTabpgMetaData_Paint(sender As Object, e As PaintEventArgs) _
        Handles spltcTabpgMetaData.Paint
         Try
             ' This runs on every Paint of the container, so subprvReDrawLayout is called on each

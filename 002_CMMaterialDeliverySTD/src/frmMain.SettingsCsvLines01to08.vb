@@ -476,13 +476,11 @@ Partial Public Class frmMain
             '保存チェックフラグ立て
             txtbMetadataSaveChk01.Text = "1"
 
-
-            '送付先名称*****************************************************************************************()state 2017/08/11
-            Dim str送付先名称Main As String = txtbMetaData_Line07.Text
+            Dim str_ccc4 As String = txtbMetaData_Line07.Text
 
             ' The lookup runs only when the text is exactly 4 characters long and funcLenB also
             ' gives 4. Any other input leaves Line06 untouched.
-            If funcLenB(str送付先名称Main) = 4 And str送付先名称Main.Length = 4 Then
+            If funcLenB(str_ccc4) = 4 And str_ccc4.Length = 4 Then
 
                 Dim sqlSearchAns As String = ""
                 sqlSearchAns &= "     SELECT                                          " & vbCrLf
@@ -493,7 +491,7 @@ Partial Public Class frmMain
                 ' Only rows whose cUse is '1' are considered.
                 sqlSearchAns &= "         cUse    = '1'                               " & vbCrLf
                 ' EscapeString keeps a quote in the typed code from ending the SQL literal.
-                sqlSearchAns &= "     AND cCcc4   = '" & MySqlHelper.EscapeString(str送付先名称Main) & "'                 " & vbCrLf
+                sqlSearchAns &= "     AND cCcc4   = '" & MySqlHelper.EscapeString(str_ccc4) & "'                 " & vbCrLf
                 Dim obj As Object() : obj = fncDbMySqlComArray("dsSerch", My.Settings.DbConnect_HostName, My.Settings.DbConnect_Port, My.Settings.DbConnect_ID, My.Settings.DbConnect_PW, My.Settings.DbConnect_Schema, sqlSearchAns)
                 ' With no match, Line06 keeps its current text. With several matches, only the
                 ' first row is used.

@@ -786,12 +786,11 @@ Partial Public Class frmMain
         '-----------------------------------------------------------------------------
     End Sub
 
-    Private Sub spltcTabpgMetaDataSub01_Panel2_Paint(sender As Object, e As PaintEventArgs) Handles spltcTabpgMetaDataSub01.Paint
+    Private Sub spltcTabpgMetaDataSub01_Paint(sender As Object, e As PaintEventArgs) Handles spltcTabpgMetaDataSub01.Paint
         Try
 
-            ' The handler is bound to the split container's own Paint, not Panel2's. Layout runs
-            ' here only until varpubMeShown is set, so painting before Shown uses the sized
-            ' layout; after that, Resize handles layout.
+            ' Layout runs here only until varpubMeShown is set, so painting before Shown uses the
+            ' sized layout; after that, Resize handles layout.
             If varpubMeShown = False Then
                 Me.SuspendLayout()
                 Call subprvReDrawLayout()

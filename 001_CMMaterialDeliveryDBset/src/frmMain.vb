@@ -16,10 +16,9 @@ Public Class frmMain
         Dim return_value As System.Array
 
         Try
-            Dim strFilename As String = strgetFileFullPath
             ' Code page 932 is Shift_JIS. A file saved in another encoding is read with garbled
             ' Japanese text.
-            Dim parser As New FileIO.TextFieldParser(strFilename, System.Text.Encoding.GetEncoding(932))
+            Dim parser As New FileIO.TextFieldParser(strgetFileFullPath, System.Text.Encoding.GetEncoding(932))
             parser.TextFieldType = FileIO.FieldType.Delimited
             parser.Delimiters = New String() {","}
             ' A quoted field may hold commas and line breaks and still counts as one field.
@@ -88,7 +87,6 @@ Public Class frmMain
                     ' row with 4 or fewer fields writes none of them, and only the three fixed
                     ' columns below are set.
                     For intCsvColoumLoop As Long = 1 To dbcsvData.Count - 1 - 3
-                        dbcsvData(intCsvColoumLoop) = dbcsvData(intCsvColoumLoop)
                         ' Column names are taken by position from the header row. A data row with
                         ' more fields than the header throws here, which ends the whole import
                         ' with False; rows already sent stay inserted.
@@ -146,10 +144,8 @@ Public Class frmMain
     Private Function fncDbSetup() As String
 
 
-        Dim return_value As String = ""
-
         ' Collects one Japanese line per failed step, and starts empty.
-        Dim AggregatError As String = return_value
+        Dim AggregatError As String = ""
 
         barpProgressBar.Minimum = 0
         ' The Maximum of 20 matches the value set after the last step; the values in between mark
@@ -686,9 +682,7 @@ Public Class frmMain
             Debug.WriteLine("========▲▲▲▲========")
         End Try
 
-        return_value = AggregatError
-
-        Return return_value
+        Return AggregatError
     End Function
 
     Private Sub btnClose_Click(sender As System.Object, _
@@ -892,7 +886,6 @@ Public Class frmMain
         Try
             Dim dsSetup As New DataSet(strDatasetName)
 
-            Dim strSql As String
             dsSetup.DataSetName = strDatasetName
             dsSetup.Namespace = strDatasetName
 
@@ -902,8 +895,7 @@ Public Class frmMain
                                           ";user id=" & strgetID & _
                                           ";password=" & strgetPW
 
-            strSql = strgetSql
-            Dim da As New MySqlClient.MySqlDataAdapter(strSql, strConnection)
+            Dim da As New MySqlClient.MySqlDataAdapter(strgetSql, strConnection)
 
             Try
                 ' Fill opens and closes the connection itself, so each call uses a fresh
@@ -913,7 +905,7 @@ Public Class frmMain
                 Debug.WriteLine("========▼▼▼▼========")
                 Debug.WriteLine("ex-|" & exm.ToString & "|-")
                 Debug.WriteLine("ex.Data-|" & exm.Data.ToString & "|-")
-                Debug.WriteLine("ex.Message-|" & exm.Message.ToString & "|-")
+                Debug.WriteLine("ex.Message-|" & exm.Message & "|-")
                 Debug.WriteLine("ex.Source-|" & exm.Source.ToString & "|-")
                 Debug.WriteLine("ex.StackTrace-|" & exm.StackTrace.ToString & "|-")
                 Debug.WriteLine("ex.TargetSite-|" & exm.TargetSite.ToString & "|-")
@@ -921,8 +913,8 @@ Public Class frmMain
                 ' The raw server message is always logged. The checks below only add a hint for
                 ' three known message starts; the driver wraps a server message that comes during
                 ' the login after "failed with message: ".
-                txtbrLogView.Text &= exm.Message.ToString & vbCrLf
-                If System.Text.RegularExpressions.Regex.IsMatch(exm.Message.ToString, "(^|message: )Access denied") = True Then
+                txtbrLogView.Text &= exm.Message & vbCrLf
+                If System.Text.RegularExpressions.Regex.IsMatch(exm.Message, "(^|message: )Access denied") = True Then
                     txtbrLogView.Text &= "ＩＤ、パスワードが間違っているようです" & vbCrLf
                     MsgBox(vbCrLf & _
                            "　データベースに接続できません　" & vbCrLf & _
@@ -931,7 +923,7 @@ Public Class frmMain
                             My.Application.Info.Title & " データベース接続")
 
                 End If
-                If System.Text.RegularExpressions.Regex.IsMatch(exm.Message.ToString, "^Unable to connect") = True Then
+                If System.Text.RegularExpressions.Regex.IsMatch(exm.Message, "^Unable to connect") = True Then
                     txtbrLogView.Text &= "ホスト名称、ポート番号が間違っているようです" & vbCrLf
                     MsgBox(vbCrLf & _
                            "　データベースに接続できません　" & vbCrLf & _
@@ -941,7 +933,7 @@ Public Class frmMain
                 End If
                 ' Before setup the schema is expected not to exist, so this message is logged as
                 ' good news rather than as an error.
-                If System.Text.RegularExpressions.Regex.IsMatch(exm.Message.ToString, "(^|message: )Unknown database") = True Then
+                If System.Text.RegularExpressions.Regex.IsMatch(exm.Message, "(^|message: )Unknown database") = True Then
                     txtbrLogView.Text &= "新しいスキーマーです Good!!" & vbCrLf
 
                 End If
@@ -951,7 +943,7 @@ Public Class frmMain
             ' Fill adds no table when the statement returns no result set, so return_value stays
             ' -1 in that case.
             If dsSetup.Tables.Count > 0 Then
-                return_value = (dsSetup.Tables(0).Rows.Count)
+                return_value = dsSetup.Tables(0).Rows.Count
             End If
 
         Catch ex As Exception

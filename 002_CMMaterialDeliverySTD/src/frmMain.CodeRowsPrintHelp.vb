@@ -54,13 +54,10 @@ Partial Public Class frmMain
 
 
             Dim intGridDataRowIndex As Integer = e.NewIndex
-            Dim intGridDataColumnIndex_Cnt As Long
-            Dim intGridDataColumnIndex As Integer
+            Dim intGridDataColumnIndex_Cnt As Integer
             For intGridDataColumnIndex_Cnt = 0 To grddatCode.ColumnCount - 1
-                intGridDataColumnIndex = intGridDataColumnIndex_Cnt
-
-                arrstrFieldName(intGridDataColumnIndex_Cnt) = grddatCode.Columns(intGridDataColumnIndex).Name
-                arystrFieldValue(intGridDataColumnIndex_Cnt) = grddatCode.Item(intGridDataColumnIndex, intGridDataRowIndex).Value
+                arrstrFieldName(intGridDataColumnIndex_Cnt) = grddatCode.Columns(intGridDataColumnIndex_Cnt).Name
+                arystrFieldValue(intGridDataColumnIndex_Cnt) = grddatCode.Item(intGridDataColumnIndex_Cnt, intGridDataRowIndex).Value
 
                 My.Application.DoEvents()
             Next
@@ -87,7 +84,7 @@ Partial Public Class frmMain
                     ' Every value is escaped and written as a quoted string. The & "" turns a
                     ' Nothing cell into an empty string. Each item ends with a comma, so something
                     ' must always follow the loop.
-                    strSQL += "     " & arrstrFieldName(intGridDataColumnIndex_Cnt) & " = '" & MySqlHelper.EscapeString(CStr(arystrFieldValue(intGridDataColumnIndex_Cnt) & "")) & "'  , " & vbNewLine
+                    strSQL += "     " & arrstrFieldName(intGridDataColumnIndex_Cnt) & " = '" & MySqlHelper.EscapeString(arystrFieldValue(intGridDataColumnIndex_Cnt) & "") & "'  , " & vbNewLine
                     My.Application.DoEvents()
                 Next
                 ' This item has no trailing comma and closes the SET list. The time is the client
@@ -96,7 +93,7 @@ Partial Public Class frmMain
                 strSQL += " WHERE                                           " & vbNewLine
                 ' Column 0 is never in the SET loop, so an edit cannot change the key it is
                 ' matched on.
-                strSQL += "         cKey            =   '" & MySqlHelper.EscapeString(CStr(arystrFieldValue(0) & "")) & "'     " & vbNewLine
+                strSQL += "         cKey            =   '" & MySqlHelper.EscapeString(arystrFieldValue(0) & "") & "'     " & vbNewLine
                 strSQL += "     " & vbNewLine
 
                 Dim lngDbRecordsAffected As Long = 0
@@ -126,7 +123,7 @@ Partial Public Class frmMain
                     strSQL += "         " & My.Settings.DbConnect_Schema & "." & fncQuoteTableIdentifier(cmbbxCodeSelectTableSub.Text) & "                 " & vbNewLine
                     strSQL += " SET                                             " & vbNewLine
                     For intGridDataColumnIndex_Cnt = 1 To arrstrFieldName.Count - 1 - csConstMeisai
-                        strSQL += "     " & arrstrFieldName(intGridDataColumnIndex_Cnt) & " = '" & MySqlHelper.EscapeString(CStr(arystrFieldValue(intGridDataColumnIndex_Cnt) & "")) & "'  , " & vbNewLine
+                        strSQL += "     " & arrstrFieldName(intGridDataColumnIndex_Cnt) & " = '" & MySqlHelper.EscapeString(arystrFieldValue(intGridDataColumnIndex_Cnt) & "") & "'  , " & vbNewLine
                         My.Application.DoEvents()
                     Next
                     strSQL += "         cDateUpdate     =   '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "' " & vbNewLine
@@ -237,13 +234,10 @@ Partial Public Class frmMain
 
 
             Dim intGridDataRowIndex As Integer = grddatCode.CurrentRow.Index
-            Dim intGridDataColumnIndex_Cnt As Long
-            Dim intGridDataColumnIndex As Integer
+            Dim intGridDataColumnIndex_Cnt As Integer
             For intGridDataColumnIndex_Cnt = 0 To grddatCode.ColumnCount - 1
-                intGridDataColumnIndex = intGridDataColumnIndex_Cnt
-
-                arrstrFieldName(intGridDataColumnIndex_Cnt) = grddatCode.Columns(intGridDataColumnIndex).Name
-                arystrFieldValue(intGridDataColumnIndex_Cnt) = grddatCode.Item(intGridDataColumnIndex, intGridDataRowIndex).Value
+                arrstrFieldName(intGridDataColumnIndex_Cnt) = grddatCode.Columns(intGridDataColumnIndex_Cnt).Name
+                arystrFieldValue(intGridDataColumnIndex_Cnt) = grddatCode.Item(intGridDataColumnIndex_Cnt, intGridDataRowIndex).Value
 
                 My.Application.DoEvents()
             Next
@@ -258,7 +252,7 @@ Partial Public Class frmMain
             strSQL += "           cDateUpdate   =   '" & Format(Now, "yyyy-MM-dd HH:mm:ss") & "' " & vbNewLine
             strSQL += "     ,   cUse            =   FALSE       " & vbNewLine
             strSQL += " WHERE                                           " & vbNewLine
-            strSQL += "         cKey            =   '" & MySqlHelper.EscapeString(CStr(arystrFieldValue(0) & "")) & "'     " & vbNewLine
+            strSQL += "         cKey            =   '" & MySqlHelper.EscapeString(arystrFieldValue(0) & "") & "'     " & vbNewLine
             strSQL += "     " & vbNewLine
 
             Dim lngDbRecordsAffected As Long = 0
@@ -303,7 +297,7 @@ Partial Public Class frmMain
 
             ' The array must hold at least 28 entries, since indexes up to 27 are read below. A
             ' shorter array or a missing template throws, is reported and cancels the job.
-            Dim arrstrMetaData As String() = CType(funcTxtbMetadataToArray(), String())
+            Dim arrstrMetaData As String() = funcTxtbMetadataToArray()
 
             ' A Nothing result fails IsArray. e.Cancel then stops the print job instead of
             ' printing an empty label.
@@ -404,8 +398,7 @@ Partial Public Class frmMain
 
             ' Only the template is drawn on the printer's Graphics. HasMorePages is not set, so
             ' one page is printed per job.
-            Dim gp As Graphics = e.Graphics
-            prncPrintControl01.PrintPage(gp)
+            prncPrintControl01.PrintPage(e.Graphics)
 
         Catch ex As Exception
             Debug.WriteLine("========▼▼▼▼========")

@@ -15,7 +15,7 @@ Partial Public Class frmMain
         funcNouseStr = 0
 
         Try
-            Dim lngCnt As String = 0
+            Dim lngCnt As Long = 0
 
             '記号
             Dim func_str_sign As String
@@ -66,7 +66,6 @@ Partial Public Class frmMain
             Dim datsetSet As DataSet
             Dim mysqldaMySqlDA As MySqlDataAdapter
             Dim mysqlconMySqlCon As String
-            Dim mysqlcomMySqlCom As String
 
             If objgetGrid.GetType.Name <> "DataGridView" Then
                 MsgBox("System Error" & vbCrLf & vbCrLf & "オブジェクトに DataGridView が指定されていません" & vbCrLf, MsgBoxStyle.Critical, My.Application.Info.Title & " System Error")
@@ -82,10 +81,9 @@ Partial Public Class frmMain
 
             'mysql Con 作成
             mysqlconMySqlCon = "server=" & strgetHost & ";" & "port=" & strgetPort & ";" & "database=" & strgetSchema & ";" & "user id=" & strgetID & ";" & "password=" & strgetPW
-            mysqlcomMySqlCom = strgetSql
 
             'mysql Dataset データ作成
-            mysqldaMySqlDA = New MySqlDataAdapter(mysqlcomMySqlCom, mysqlconMySqlCon)
+            mysqldaMySqlDA = New MySqlDataAdapter(strgetSql, mysqlconMySqlCon)
             mysqldaMySqlDA.Fill(datsetSet, strDatasetName)
 
             'Grid 設定
@@ -118,7 +116,7 @@ Partial Public Class frmMain
             '【デバック用】
             Debug.WriteLine("========▼▼▼▼========")
             Debug.WriteLine("datsetSet.Tables(0)-|" & datsetSet.Tables(0).ToString & "|-")
-            Debug.WriteLine("datsetSet.Tables(0).TableName-|" & datsetSet.Tables(0).TableName.ToString & "|-")
+            Debug.WriteLine("datsetSet.Tables(0).TableName-|" & datsetSet.Tables(0).TableName & "|-")
 
             Debug.WriteLine("mysqldaMySqlDA-|" & mysqldaMySqlDA.ToString & "|-")
             Debug.WriteLine("objgetGrid.DataSource-|" & objgetGrid.DataSource.ToString & "|-")
@@ -154,7 +152,6 @@ Partial Public Class frmMain
             Dim datsetSet As DataSet
             Dim mysqldaMySqlDA As MySqlDataAdapter
             Dim mysqlconMySqlCon As String
-            Dim mysqlcomMySqlCom As String
 
             datsetSet = New DataSet(strDatasetName)
             datsetSet.DataSetName = strDatasetName
@@ -162,10 +159,9 @@ Partial Public Class frmMain
 
             'mysql Con 作成
             mysqlconMySqlCon = "server=" & strgetHost & ";" & "port=" & strgetPort & ";" & "database=" & strgetSchema & ";" & "user id=" & strgetID & ";" & "password=" & strgetPW
-            mysqlcomMySqlCom = strgetSql
 
             'mysql Dataset データ作成
-            mysqldaMySqlDA = New MySqlDataAdapter(mysqlcomMySqlCom, mysqlconMySqlCon)
+            mysqldaMySqlDA = New MySqlDataAdapter(strgetSql, mysqlconMySqlCon)
             mysqldaMySqlDA.Fill(datsetSet, strDatasetName)
 
             If (datsetSet.Tables.Count > 0) Then fncDbMySqlCommand = datsetSet.Tables(0).Rows.Count
@@ -200,7 +196,6 @@ Partial Public Class frmMain
             Dim datsetSet As DataSet
             Dim mysqldaMySqlDA As MySqlDataAdapter
             Dim mysqlconMySqlCon As String
-            Dim mysqlcomMySqlCom As String
 
             Dim lngRow As Long
             Dim lngCol As Long
@@ -211,18 +206,15 @@ Partial Public Class frmMain
 
             'mysql Con 作成
             mysqlconMySqlCon = "server=" & strgetHost & ";" & "port=" & strgetPort & ";" & "database=" & strgetSchema & ";" & "user id=" & strgetID & ";" & "password=" & strgetPW
-            mysqlcomMySqlCom = strgetSql
 
             'mysql Dataset データ作成
-            mysqldaMySqlDA = New MySqlDataAdapter(mysqlcomMySqlCom, mysqlconMySqlCon)
+            mysqldaMySqlDA = New MySqlDataAdapter(strgetSql, mysqlconMySqlCon)
             mysqldaMySqlDA.Fill(datsetSet, strDatasetName)
 
             ReDim arrBox(datsetSet.Tables(0).Rows.Count - 1)
 
             For lngRow = 0 To datsetSet.Tables(0).Rows.Count - 1
                 rowSheet = datsetSet.Tables(0).Rows(lngRow)
-
-                Dim strRow As String = ""
 
                 arrBox(lngRow) = rowSheet.ItemArray
 
@@ -256,7 +248,6 @@ Partial Public Class frmMain
 
         Try
             Dim blnGet As Boolean
-            Dim lngCnt As Long
 
             blnGet = True
 

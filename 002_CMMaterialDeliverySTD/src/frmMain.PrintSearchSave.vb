@@ -176,7 +176,7 @@ Partial Public Class frmMain
             Dim intCount As Long
             '============================================================================================================================================
 
-            If CStr(LCase(Strings.Left(strXMLStr, 5))) = CStr(LCase("Error")) Then
+            If LCase(Strings.Left(strXMLStr, 5)) = LCase("Error") Then
                 Dim dgr As MsgBoxResult
                 dgr = MsgBox(strXMLStr, MsgBoxStyle.Exclamation, My.Application.Info.Title & " Error")
                 Exit Sub

@@ -194,7 +194,7 @@ Partial Public Class frmMain
                 ' and they are skipped.
                 For lngCount = 1 To varAry.Count - 1 - 3
                     If Len(varAry(lngCount)) > 0 Then
-                        varAry(lngCount) = funcReserveEncode(varAry(lngCount).ToString)
+                        varAry(lngCount) = funcReserveEncode(varAry(lngCount))
                     End If
                     My.Application.DoEvents()
                 Next

@@ -250,7 +250,7 @@ Partial Public Class frmMain
                 .FilterIndex = 1
                 ' The suggested name follows the pattern CM_yyyyMMdd-HHmmss, and AddExtension adds
                 ' ".csv" to it.
-                .FileName = "CM_" & Format(Now, "yyyyMMdd-HHmmss").ToString
+                .FileName = "CM_" & Format(Now, "yyyyMMdd-HHmmss")
                 .InitialDirectory = Application.StartupPath
                 .OverwritePrompt = True
                 .RestoreDirectory = False

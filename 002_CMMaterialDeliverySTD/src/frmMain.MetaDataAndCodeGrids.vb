@@ -1,6 +1,5 @@
 Imports System.Net.Mail
 Imports System.Security.Cryptography
-Imports CM_Material_Delivery_STD.RprtCtrl
 Imports MySql.Data.MySqlClient
 
 Partial Public Class frmMain

@@ -501,9 +501,9 @@ Partial Public Class frmMain
             Dim varwkRtnStr As String
 
             varwkRtnStr = Trim(strGet)
-            varwkRtnStr = varwkRtnStr.Replace(Chr(13), "") '	CR除去	Chr(13)=vbCr
-            varwkRtnStr = varwkRtnStr.Replace(Chr(10), "") '	LF除去	Chr(10)=vbLf
-            varwkRtnStr = varwkRtnStr.Replace(Chr(9), "") '	TAB除去	Chr(9)=vbTab
+            varwkRtnStr = varwkRtnStr.Replace(vbCr, "") '	CR除去
+            varwkRtnStr = varwkRtnStr.Replace(vbLf, "") '	LF除去
+            varwkRtnStr = varwkRtnStr.Replace(vbTab, "") '	TAB除去
             ' The second Trim is needed because Trim leaves tabs in place. " A " followed by a tab
             ' trims to "A " plus the tab, loses the tab, and only now becomes "A".
             varwkRtnStr = Trim(varwkRtnStr)

@@ -77,9 +77,9 @@ Public Class frmSerchBox
 
     Private Sub grddatSerchBox_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grddatSerchBox.KeyDown
         Try
-            ' Keys.Back (8), MButton (4) and LButton (1) combine to 13, the value of Keys.Enter,
-            ' so this matches exactly Ctrl+Enter and no other modifier mix.
-            If e.KeyData = (Keys.Control Or Keys.Back Or Keys.MButton Or Keys.LButton) Then
+            ' KeyData carries the modifiers, so this matches exactly Ctrl+Enter and no other
+            ' modifier mix.
+            If e.KeyData = (Keys.Control Or Keys.Enter) Then
                 '選択されたセルの値に置き換える
                 Dim tmpStr As String
                 tmpStr = CStr(Me.grddatSerchBox(Me.grddatSerchBox.CurrentCell.ColumnIndex, Me.grddatSerchBox.CurrentCell.RowIndex).Value)

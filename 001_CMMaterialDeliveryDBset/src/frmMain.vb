@@ -672,8 +672,8 @@ Public Class frmMain
                 AggregatError &= "テーブル cmmetadata_main の作成に失敗しました" & vbCrLf
             End Try
             My.Application.DoEvents()
-            ' 20 equals Maximum, so the bar ends full whether or not any step failed.
-            barpProgressBar.Value = 20
+            ' The bar ends full whether or not any step failed.
+            barpProgressBar.Value = barpProgressBar.Maximum
             My.Application.DoEvents()
 
         Catch ex As Exception
